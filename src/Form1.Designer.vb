@@ -67,9 +67,9 @@ Partial Class Form1
         '
         'dgv1
         '
-        Me.dgv1.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgv1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgv1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.col_SystemName, Me.col_NICname})
+        Me.dgv1.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgv1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgv1.Location = New System.Drawing.Point(0, 0)
         Me.dgv1.Name = "dgv1"
