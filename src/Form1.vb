@@ -105,8 +105,9 @@ Public Class Form1
         Else
             xout1b = File.ReadAllText(Application.StartupPath.ToString & "\NIC_SpeedDuplex.config")
             Dim xout1ba() As String = Split(xout1b, "</NICSIGNORE>", , CompareMethod.Binary)
-            ' Index (1) requires a <NICSIGNORE> tag before the first </NICSIGNORE>.
             Dim xout1bb() As String = Split(xout1ba(0), "<NICSIGNORE>")
+            ' Without a <NICSIGNORE> tag before the first </NICSIGNORE> nothing is ignored.
+            If xout1bb.Length < 2 Then Exit Sub
             ' Splitting on the closing tag leaves each name at the end of its own chunk. For
             ' example, "<driverdesc>A</driverdesc> <driverdesc>B</driverdesc>" gives "A" and "B".
             ' Whitespace between entries falls before <driverdesc> and is dropped. The trailing
@@ -151,6 +152,7 @@ Public Class Form1
                     Dim oFinalKey As RegistryKey = oReg.OpenSubKey("System\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002bE10318}")
                     Dim xSubNames() = oFinalKey.GetSubKeyNames()
                     For Each xOut In xSubNames
+                        oFinalKey.Close()
                         ' The key is opened writable even in No Change mode, because the branches
                         ' below may write to it. If write access is refused, the call throws and
                         ' the rest of this system is reported as an error.
@@ -434,6 +436,7 @@ Public Class Form1
                     Next
 
                     oFinalKey.Close()
+                    oReg.Close()
 
                 Catch ex As Exception
                     ' The error replaces any adapter text already written for this system.
@@ -481,6 +484,12 @@ Public Class Form1
     ''' </summary>
     Private Sub btn_ListAllNICs_Click(sender As System.Object, e As System.EventArgs) Handles btn_ListAllNICs.Click
 
+        ' As in btn_Check_Click, the loop below calls DoEvents, so these stay disabled meanwhile.
+        btn_Check.Enabled = False
+        btn_ListAllNICs.Enabled = False
+        btn_Clear.Enabled = False
+        btn_ClearNicInfo.Enabled = False
+
         Dim xRowCounter As Integer = 0
         Dim xNicList As New List(Of String)
 
@@ -506,6 +515,7 @@ Public Class Form1
                     Dim oFinalKey As RegistryKey = oReg.OpenSubKey("System\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002bE10318}")
                     Dim xSubNames() = oFinalKey.GetSubKeyNames()
                     For Each s1 In xSubNames
+                        oFinalKey.Close()
                         oFinalKey = oReg.OpenSubKey("System\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002bE10318}\" & s1, True)
 
                         If Not String.IsNullOrEmpty(oFinalKey.GetValue("DriverDesc")) Then
@@ -533,6 +543,7 @@ Public Class Form1
 
                     Next
                     oFinalKey.Close()
+                    oReg.Close()
 
                     Application.DoEvents()
 
@@ -545,6 +556,10 @@ Public Class Form1
             Application.DoEvents()
         Next
 
+        btn_Check.Enabled = True
+        btn_ListAllNICs.Enabled = True
+        btn_Clear.Enabled = True
+        btn_ClearNicInfo.Enabled = True
     End Sub
 
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load

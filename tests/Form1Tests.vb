@@ -20,7 +20,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub StartReportsMissingOrMalformedConfig()
+    Public Sub StartReportsMissingOrMalformedConfigAndTakesOneWithoutIgnoreSection()
         Dim xPath = Path.Combine(AppContext.BaseDirectory, "NIC_SpeedDuplex.config")
         Dim xShipped = File.ReadAllText(xPath)
         Try
@@ -44,6 +44,14 @@ Public Class Form1Tests
                 Assert.Equal(1, f.dgv2.Rows.Count)
                 Assert.Equal("A", f.dgv2(0, 0).Value)
                 Assert.Equal({"C"}, f.IgnoredNics)
+            End Using
+
+            ' Without an ignore section the profiles load and nothing is ignored.
+            File.WriteAllText(xPath, Split(xShipped, "<NICSIGNORE>")(0))
+            Using f As New Form1
+                Assert.Empty(ClosingModals(AddressOf f.Show))
+                Assert.Equal(2, f.dgv2.Rows.Count)
+                Assert.Empty(f.IgnoredNics)
             End Using
         Finally
             File.WriteAllText(xPath, xShipped)
