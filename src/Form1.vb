@@ -151,74 +151,74 @@ Public Class Form1
                     Dim xNicNameInfo As String = vbNullString
                     Dim oFinalKey As RegistryKey = oReg.OpenSubKey("System\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002bE10318}")
                     Dim xSubNames() = oFinalKey.GetSubKeyNames()
-                    For Each xOut In xSubNames
+                    For Each xSubName In xSubNames
                         oFinalKey.Close()
                         ' The key is opened writable even in No Change mode, because the branches
                         ' below may write to it. If write access is refused, the call throws and
                         ' the rest of this system is reported as an error.
-                        oFinalKey = oReg.OpenSubKey("System\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002bE10318}\" & xOut, True)
+                        oFinalKey = oReg.OpenSubKey("System\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002bE10318}\" & xSubName, True)
 
                         'Do the work here
 
-                        Dim xDRE2RowCounter As Integer = 0
+                        Dim xDgv2RowCounter As Integer = 0
 
                         For Each rowD2 In dgv2.Rows
                             ' The profile name is compared without regard to case. The ignore list
                             ' uses List.Contains, which is case-sensitive, so an ignore entry must
                             ' match the registry spelling exactly. dgv2 does not allow user-added
                             ' rows, so every row there has a name from the file.
-                            If Not String.IsNullOrEmpty(oFinalKey.GetValue("driverdesc")) AndAlso (dgv2(0, xDRE2RowCounter).Value.ToString.ToLower = oFinalKey.GetValue("driverdesc").ToString.ToLower And Not IgnoredNics.Contains(oFinalKey.GetValue("driverdesc").ToString)) Then
+                            If Not String.IsNullOrEmpty(oFinalKey.GetValue("driverdesc")) AndAlso (dgv2(0, xDgv2RowCounter).Value.ToString.ToLower = oFinalKey.GetValue("driverdesc").ToString.ToLower And Not IgnoredNics.Contains(oFinalKey.GetValue("driverdesc").ToString)) Then
 
-                                Dim xOut2 = oFinalKey.GetValue(dgv2(1, xDRE2RowCounter).Value)
+                                Dim xRegValue = oFinalKey.GetValue(dgv2(1, xDgv2RowCounter).Value)
 
                                 ' The cases are tested in column order, and the first equal one
                                 ' wins. If a profile holds the same value in two columns, the
                                 ' earlier label is shown.
-                                Select Case xOut2
-                                    Case dgv2(2, xDRE2RowCounter).Value
+                                Select Case xRegValue
+                                    Case dgv2(2, xDgv2RowCounter).Value
                                         xSpeedDesc = "Auto"
-                                    Case dgv2(3, xDRE2RowCounter).Value
+                                    Case dgv2(3, xDgv2RowCounter).Value
                                         xSpeedDesc = "10 Mb Full"
-                                    Case dgv2(4, xDRE2RowCounter).Value
+                                    Case dgv2(4, xDgv2RowCounter).Value
                                         xSpeedDesc = "10 Mb Half"
-                                    Case dgv2(5, xDRE2RowCounter).Value
+                                    Case dgv2(5, xDgv2RowCounter).Value
                                         xSpeedDesc = "100 Mb Full"
-                                    Case dgv2(6, xDRE2RowCounter).Value
+                                    Case dgv2(6, xDgv2RowCounter).Value
                                         xSpeedDesc = "100 Mb Half"
-                                    Case dgv2(7, xDRE2RowCounter).Value
+                                    Case dgv2(7, xDgv2RowCounter).Value
                                         xSpeedDesc = "1000"
-                                    Case dgv2(8, xDRE2RowCounter).Value
+                                    Case dgv2(8, xDgv2RowCounter).Value
                                         xSpeedDesc = "Auto1000"
-                                    Case dgv2(9, xDRE2RowCounter).Value
+                                    Case dgv2(9, xDgv2RowCounter).Value
                                         xSpeedDesc = "HWDefault"
                                     Case Else
                                         xSpeedDesc = "Unknown"
                                 End Select
 
                                 ' //AutoSelect
-                                If radio_AutoSelect.Checked AndAlso Not xOut2 = dgv2(2, xDRE2RowCounter).Value Then
+                                If radio_AutoSelect.Checked AndAlso Not xRegValue = dgv2(2, xDgv2RowCounter).Value Then
                                     ' The write stores the grid text as a string value. The key is
                                     ' read back afterwards, so the label shows what the key now
                                     ' holds rather than what was requested. The radio buttons
                                     ' share one GroupBox, so at most one of these blocks writes.
-                                    oFinalKey.SetValue(dgv2(1, xDRE2RowCounter).Value, dgv2(2, xDRE2RowCounter).Value)
-                                    xOut2 = oFinalKey.GetValue(dgv2(1, xDRE2RowCounter).Value)
-                                    Select Case xOut2
-                                        Case dgv2(2, xDRE2RowCounter).Value
+                                    oFinalKey.SetValue(dgv2(1, xDgv2RowCounter).Value, dgv2(2, xDgv2RowCounter).Value)
+                                    xRegValue = oFinalKey.GetValue(dgv2(1, xDgv2RowCounter).Value)
+                                    Select Case xRegValue
+                                        Case dgv2(2, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto"
-                                        Case dgv2(3, xDRE2RowCounter).Value
+                                        Case dgv2(3, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Full"
-                                        Case dgv2(4, xDRE2RowCounter).Value
+                                        Case dgv2(4, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Half"
-                                        Case dgv2(5, xDRE2RowCounter).Value
+                                        Case dgv2(5, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Full"
-                                        Case dgv2(6, xDRE2RowCounter).Value
+                                        Case dgv2(6, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Half"
-                                        Case dgv2(7, xDRE2RowCounter).Value
+                                        Case dgv2(7, xDgv2RowCounter).Value
                                             xSpeedDesc = "1000"
-                                        Case dgv2(8, xDRE2RowCounter).Value
+                                        Case dgv2(8, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto1000"
-                                        Case dgv2(9, xDRE2RowCounter).Value
+                                        Case dgv2(9, xDgv2RowCounter).Value
                                             xSpeedDesc = "HWDefault"
                                         Case Else
                                             xSpeedDesc = "Unknown"
@@ -226,26 +226,26 @@ Public Class Form1
                                 End If
 
                                 ' //10Full
-                                If radio_10Full.Checked AndAlso Not xOut2 = dgv2(3, xDRE2RowCounter).Value Then
-                                    oFinalKey.SetValue(dgv2(1, xDRE2RowCounter).Value, dgv2(3, xDRE2RowCounter).Value)
-                                    xOut2 = oFinalKey.GetValue(dgv2(1, xDRE2RowCounter).Value)
+                                If radio_10Full.Checked AndAlso Not xRegValue = dgv2(3, xDgv2RowCounter).Value Then
+                                    oFinalKey.SetValue(dgv2(1, xDgv2RowCounter).Value, dgv2(3, xDgv2RowCounter).Value)
+                                    xRegValue = oFinalKey.GetValue(dgv2(1, xDgv2RowCounter).Value)
 
-                                    Select Case xOut2
-                                        Case dgv2(2, xDRE2RowCounter).Value
+                                    Select Case xRegValue
+                                        Case dgv2(2, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto"
-                                        Case dgv2(3, xDRE2RowCounter).Value
+                                        Case dgv2(3, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Full"
-                                        Case dgv2(4, xDRE2RowCounter).Value
+                                        Case dgv2(4, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Half"
-                                        Case dgv2(5, xDRE2RowCounter).Value
+                                        Case dgv2(5, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Full"
-                                        Case dgv2(6, xDRE2RowCounter).Value
+                                        Case dgv2(6, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Half"
-                                        Case dgv2(7, xDRE2RowCounter).Value
+                                        Case dgv2(7, xDgv2RowCounter).Value
                                             xSpeedDesc = "1000"
-                                        Case dgv2(8, xDRE2RowCounter).Value
+                                        Case dgv2(8, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto1000"
-                                        Case dgv2(9, xDRE2RowCounter).Value
+                                        Case dgv2(9, xDgv2RowCounter).Value
                                             xSpeedDesc = "HWDefault"
                                         Case Else
                                             xSpeedDesc = "Unknown"
@@ -253,26 +253,26 @@ Public Class Form1
                                 End If
 
                                 ' //10Half
-                                If radio_10Half.Checked AndAlso Not xOut2 = dgv2(4, xDRE2RowCounter).Value Then
-                                    oFinalKey.SetValue(dgv2(1, xDRE2RowCounter).Value, dgv2(4, xDRE2RowCounter).Value)
-                                    xOut2 = oFinalKey.GetValue(dgv2(1, xDRE2RowCounter).Value)
+                                If radio_10Half.Checked AndAlso Not xRegValue = dgv2(4, xDgv2RowCounter).Value Then
+                                    oFinalKey.SetValue(dgv2(1, xDgv2RowCounter).Value, dgv2(4, xDgv2RowCounter).Value)
+                                    xRegValue = oFinalKey.GetValue(dgv2(1, xDgv2RowCounter).Value)
 
-                                    Select Case xOut2
-                                        Case dgv2(2, xDRE2RowCounter).Value
+                                    Select Case xRegValue
+                                        Case dgv2(2, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto"
-                                        Case dgv2(3, xDRE2RowCounter).Value
+                                        Case dgv2(3, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Full"
-                                        Case dgv2(4, xDRE2RowCounter).Value
+                                        Case dgv2(4, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Half"
-                                        Case dgv2(5, xDRE2RowCounter).Value
+                                        Case dgv2(5, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Full"
-                                        Case dgv2(6, xDRE2RowCounter).Value
+                                        Case dgv2(6, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Half"
-                                        Case dgv2(7, xDRE2RowCounter).Value
+                                        Case dgv2(7, xDgv2RowCounter).Value
                                             xSpeedDesc = "1000"
-                                        Case dgv2(8, xDRE2RowCounter).Value
+                                        Case dgv2(8, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto1000"
-                                        Case dgv2(9, xDRE2RowCounter).Value
+                                        Case dgv2(9, xDgv2RowCounter).Value
                                             xSpeedDesc = "HWDefault"
                                         Case Else
                                             xSpeedDesc = "Unknown"
@@ -280,26 +280,26 @@ Public Class Form1
                                 End If
 
                                 ' //100Full
-                                If radio_100Full.Checked AndAlso Not xOut2 = dgv2(5, xDRE2RowCounter).Value Then
-                                    oFinalKey.SetValue(dgv2(1, xDRE2RowCounter).Value, dgv2(5, xDRE2RowCounter).Value)
-                                    xOut2 = oFinalKey.GetValue(dgv2(1, xDRE2RowCounter).Value)
+                                If radio_100Full.Checked AndAlso Not xRegValue = dgv2(5, xDgv2RowCounter).Value Then
+                                    oFinalKey.SetValue(dgv2(1, xDgv2RowCounter).Value, dgv2(5, xDgv2RowCounter).Value)
+                                    xRegValue = oFinalKey.GetValue(dgv2(1, xDgv2RowCounter).Value)
 
-                                    Select Case xOut2
-                                        Case dgv2(2, xDRE2RowCounter).Value
+                                    Select Case xRegValue
+                                        Case dgv2(2, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto"
-                                        Case dgv2(3, xDRE2RowCounter).Value
+                                        Case dgv2(3, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Full"
-                                        Case dgv2(4, xDRE2RowCounter).Value
+                                        Case dgv2(4, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Half"
-                                        Case dgv2(5, xDRE2RowCounter).Value
+                                        Case dgv2(5, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Full"
-                                        Case dgv2(6, xDRE2RowCounter).Value
+                                        Case dgv2(6, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Half"
-                                        Case dgv2(7, xDRE2RowCounter).Value
+                                        Case dgv2(7, xDgv2RowCounter).Value
                                             xSpeedDesc = "1000"
-                                        Case dgv2(8, xDRE2RowCounter).Value
+                                        Case dgv2(8, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto1000"
-                                        Case dgv2(9, xDRE2RowCounter).Value
+                                        Case dgv2(9, xDgv2RowCounter).Value
                                             xSpeedDesc = "HWDefault"
                                         Case Else
                                             xSpeedDesc = "Unknown"
@@ -307,26 +307,26 @@ Public Class Form1
                                 End If
 
                                 ' //100Half
-                                If radio_100Half.Checked AndAlso Not xOut2 = dgv2(6, xDRE2RowCounter).Value Then
-                                    oFinalKey.SetValue(dgv2(1, xDRE2RowCounter).Value, dgv2(6, xDRE2RowCounter).Value)
-                                    xOut2 = oFinalKey.GetValue(dgv2(1, xDRE2RowCounter).Value)
+                                If radio_100Half.Checked AndAlso Not xRegValue = dgv2(6, xDgv2RowCounter).Value Then
+                                    oFinalKey.SetValue(dgv2(1, xDgv2RowCounter).Value, dgv2(6, xDgv2RowCounter).Value)
+                                    xRegValue = oFinalKey.GetValue(dgv2(1, xDgv2RowCounter).Value)
 
-                                    Select Case xOut2
-                                        Case dgv2(2, xDRE2RowCounter).Value
+                                    Select Case xRegValue
+                                        Case dgv2(2, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto"
-                                        Case dgv2(3, xDRE2RowCounter).Value
+                                        Case dgv2(3, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Full"
-                                        Case dgv2(4, xDRE2RowCounter).Value
+                                        Case dgv2(4, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Half"
-                                        Case dgv2(5, xDRE2RowCounter).Value
+                                        Case dgv2(5, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Full"
-                                        Case dgv2(6, xDRE2RowCounter).Value
+                                        Case dgv2(6, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Half"
-                                        Case dgv2(7, xDRE2RowCounter).Value
+                                        Case dgv2(7, xDgv2RowCounter).Value
                                             xSpeedDesc = "1000"
-                                        Case dgv2(8, xDRE2RowCounter).Value
+                                        Case dgv2(8, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto1000"
-                                        Case dgv2(9, xDRE2RowCounter).Value
+                                        Case dgv2(9, xDgv2RowCounter).Value
                                             xSpeedDesc = "HWDefault"
                                         Case Else
                                             xSpeedDesc = "Unknown"
@@ -334,26 +334,26 @@ Public Class Form1
                                 End If
 
                                 ' //1000
-                                If radio_1000.Checked AndAlso Not xOut2 = dgv2(7, xDRE2RowCounter).Value Then
-                                    oFinalKey.SetValue(dgv2(1, xDRE2RowCounter).Value, dgv2(7, xDRE2RowCounter).Value)
-                                    xOut2 = oFinalKey.GetValue(dgv2(1, xDRE2RowCounter).Value)
+                                If radio_1000.Checked AndAlso Not xRegValue = dgv2(7, xDgv2RowCounter).Value Then
+                                    oFinalKey.SetValue(dgv2(1, xDgv2RowCounter).Value, dgv2(7, xDgv2RowCounter).Value)
+                                    xRegValue = oFinalKey.GetValue(dgv2(1, xDgv2RowCounter).Value)
 
-                                    Select Case xOut2
-                                        Case dgv2(2, xDRE2RowCounter).Value
+                                    Select Case xRegValue
+                                        Case dgv2(2, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto"
-                                        Case dgv2(3, xDRE2RowCounter).Value
+                                        Case dgv2(3, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Full"
-                                        Case dgv2(4, xDRE2RowCounter).Value
+                                        Case dgv2(4, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Half"
-                                        Case dgv2(5, xDRE2RowCounter).Value
+                                        Case dgv2(5, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Full"
-                                        Case dgv2(6, xDRE2RowCounter).Value
+                                        Case dgv2(6, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Half"
-                                        Case dgv2(7, xDRE2RowCounter).Value
+                                        Case dgv2(7, xDgv2RowCounter).Value
                                             xSpeedDesc = "1000"
-                                        Case dgv2(8, xDRE2RowCounter).Value
+                                        Case dgv2(8, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto1000"
-                                        Case dgv2(9, xDRE2RowCounter).Value
+                                        Case dgv2(9, xDgv2RowCounter).Value
                                             xSpeedDesc = "HWDefault"
                                         Case Else
                                             xSpeedDesc = "Unknown"
@@ -361,26 +361,26 @@ Public Class Form1
                                 End If
 
                                 ' //Auto1000
-                                If radio_Auto1000.Checked AndAlso Not xOut2 = dgv2(8, xDRE2RowCounter).Value Then
-                                    oFinalKey.SetValue(dgv2(1, xDRE2RowCounter).Value, dgv2(8, xDRE2RowCounter).Value)
-                                    xOut2 = oFinalKey.GetValue(dgv2(1, xDRE2RowCounter).Value)
+                                If radio_Auto1000.Checked AndAlso Not xRegValue = dgv2(8, xDgv2RowCounter).Value Then
+                                    oFinalKey.SetValue(dgv2(1, xDgv2RowCounter).Value, dgv2(8, xDgv2RowCounter).Value)
+                                    xRegValue = oFinalKey.GetValue(dgv2(1, xDgv2RowCounter).Value)
 
-                                    Select Case xOut2
-                                        Case dgv2(2, xDRE2RowCounter).Value
+                                    Select Case xRegValue
+                                        Case dgv2(2, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto"
-                                        Case dgv2(3, xDRE2RowCounter).Value
+                                        Case dgv2(3, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Full"
-                                        Case dgv2(4, xDRE2RowCounter).Value
+                                        Case dgv2(4, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Half"
-                                        Case dgv2(5, xDRE2RowCounter).Value
+                                        Case dgv2(5, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Full"
-                                        Case dgv2(6, xDRE2RowCounter).Value
+                                        Case dgv2(6, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Half"
-                                        Case dgv2(7, xDRE2RowCounter).Value
+                                        Case dgv2(7, xDgv2RowCounter).Value
                                             xSpeedDesc = "1000"
-                                        Case dgv2(8, xDRE2RowCounter).Value
+                                        Case dgv2(8, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto1000"
-                                        Case dgv2(9, xDRE2RowCounter).Value
+                                        Case dgv2(9, xDgv2RowCounter).Value
                                             xSpeedDesc = "HWDefault"
                                         Case Else
                                             xSpeedDesc = "Unknown"
@@ -388,26 +388,26 @@ Public Class Form1
                                 End If
 
                                 ' //HWDefault
-                                If radio_HWdefault.Checked AndAlso Not xOut2 = dgv2(9, xDRE2RowCounter).Value Then
-                                    oFinalKey.SetValue(dgv2(1, xDRE2RowCounter).Value, dgv2(9, xDRE2RowCounter).Value)
-                                    xOut2 = oFinalKey.GetValue(dgv2(1, xDRE2RowCounter).Value)
+                                If radio_HWdefault.Checked AndAlso Not xRegValue = dgv2(9, xDgv2RowCounter).Value Then
+                                    oFinalKey.SetValue(dgv2(1, xDgv2RowCounter).Value, dgv2(9, xDgv2RowCounter).Value)
+                                    xRegValue = oFinalKey.GetValue(dgv2(1, xDgv2RowCounter).Value)
 
-                                    Select Case xOut2
-                                        Case dgv2(2, xDRE2RowCounter).Value
+                                    Select Case xRegValue
+                                        Case dgv2(2, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto"
-                                        Case dgv2(3, xDRE2RowCounter).Value
+                                        Case dgv2(3, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Full"
-                                        Case dgv2(4, xDRE2RowCounter).Value
+                                        Case dgv2(4, xDgv2RowCounter).Value
                                             xSpeedDesc = "10 Mb Half"
-                                        Case dgv2(5, xDRE2RowCounter).Value
+                                        Case dgv2(5, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Full"
-                                        Case dgv2(6, xDRE2RowCounter).Value
+                                        Case dgv2(6, xDgv2RowCounter).Value
                                             xSpeedDesc = "100 Mb Half"
-                                        Case dgv2(7, xDRE2RowCounter).Value
+                                        Case dgv2(7, xDgv2RowCounter).Value
                                             xSpeedDesc = "1000"
-                                        Case dgv2(8, xDRE2RowCounter).Value
+                                        Case dgv2(8, xDgv2RowCounter).Value
                                             xSpeedDesc = "Auto1000"
-                                        Case dgv2(9, xDRE2RowCounter).Value
+                                        Case dgv2(9, xDgv2RowCounter).Value
                                             xSpeedDesc = "HWDefault"
                                         Case Else
                                             xSpeedDesc = "Unknown"
@@ -428,7 +428,7 @@ Public Class Form1
                             End If
                             ' The counter advances on every profile row, matched or not, so it
                             ' stays equal to the row index.
-                            xDRE2RowCounter = xDRE2RowCounter + 1
+                            xDgv2RowCounter = xDgv2RowCounter + 1
                             Application.DoEvents()
                         Next
 
@@ -493,11 +493,11 @@ Public Class Form1
         Dim xRowCounter As Integer = 0
         Dim xNicList As New List(Of String)
 
-        Dim xCounter3 As Integer = 0
+        Dim xDgv2RowCounter As Integer = 0
         For Each rowD2 In dgv2.Rows
-            If Not dgv2(0, xCounter3).Value = vbNullString Then
-                xNicList.Add(dgv2(0, xCounter3).Value.ToString)
-                xCounter3 = xCounter3 + 1
+            If Not dgv2(0, xDgv2RowCounter).Value = vbNullString Then
+                xNicList.Add(dgv2(0, xDgv2RowCounter).Value.ToString)
+                xDgv2RowCounter = xDgv2RowCounter + 1
             End If
         Next
 
@@ -514,9 +514,9 @@ Public Class Form1
 
                     Dim oFinalKey As RegistryKey = oReg.OpenSubKey("System\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002bE10318}")
                     Dim xSubNames() = oFinalKey.GetSubKeyNames()
-                    For Each s1 In xSubNames
+                    For Each xSubName In xSubNames
                         oFinalKey.Close()
-                        oFinalKey = oReg.OpenSubKey("System\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002bE10318}\" & s1, True)
+                        oFinalKey = oReg.OpenSubKey("System\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002bE10318}\" & xSubName, True)
 
                         If Not String.IsNullOrEmpty(oFinalKey.GetValue("DriverDesc")) Then
                             Try
