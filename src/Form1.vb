@@ -33,15 +33,15 @@ Public Class Form1
                 Exit Sub
             Else
 
-                Dim xout1 As String = File.ReadAllText(Application.StartupPath.ToString & "\NIC_SpeedDuplex.config")
+                Dim xConfigText As String = File.ReadAllText(Application.StartupPath.ToString & "\NIC_SpeedDuplex.config")
                 ' Only the text before the first </ALLNICS> is parsed as profiles. Any chunk there
                 ' that contains "driverdesc" must carry all ten tags. A missing tag makes an index
                 ' (1) throw, and the catch below ends profile loading. Rows added before that
                 ' point stay in dgv2.
-                Dim xout2() As String = Split(xout1, "</ALLNICS>", , CompareMethod.Binary)
-                Dim xout3() As String = Split(xout2(0), "</NIC>")
+                Dim xAllNicsParts() As String = Split(xConfigText, "</ALLNICS>", , CompareMethod.Binary)
+                Dim xNicEntries() As String = Split(xAllNicsParts(0), "</NIC>")
 
-                For Each line In xout3
+                For Each line In xNicEntries
                     ' The match is case-sensitive, so the tag must be written in lowercase as
                     ' driverdesc.
                     If line.ToString.Contains("driverdesc") Then
@@ -97,24 +97,24 @@ Public Class Form1
 
 
         ' // Loading ignored NICs
-        Dim xout1b As String
+        Dim xIgnoreConfigText As String
         ' This part runs even after profile parsing failed, and it has no Try. The file is read a
         ' second time.
         If Not File.Exists(Application.StartupPath.ToString & "\NIC_SpeedDuplex.config") Then
             MsgBox("Unable to load Ignored NIC profiles. Please verify " & Application.StartupPath.ToString & "\NIC_SpeedDuplex.config exists.", MsgBoxStyle.Critical)
         Else
-            xout1b = File.ReadAllText(Application.StartupPath.ToString & "\NIC_SpeedDuplex.config")
-            Dim xout1ba() As String = Split(xout1b, "</NICSIGNORE>", , CompareMethod.Binary)
-            Dim xout1bb() As String = Split(xout1ba(0), "<NICSIGNORE>")
+            xIgnoreConfigText = File.ReadAllText(Application.StartupPath.ToString & "\NIC_SpeedDuplex.config")
+            Dim xIgnoreEndParts() As String = Split(xIgnoreConfigText, "</NICSIGNORE>", , CompareMethod.Binary)
+            Dim xIgnoreStartParts() As String = Split(xIgnoreEndParts(0), "<NICSIGNORE>")
             ' Without a <NICSIGNORE> tag before the first </NICSIGNORE> nothing is ignored.
-            If xout1bb.Length < 2 Then Exit Sub
+            If xIgnoreStartParts.Length < 2 Then Exit Sub
             ' Splitting on the closing tag leaves each name at the end of its own chunk. For
             ' example, "<driverdesc>A</driverdesc> <driverdesc>B</driverdesc>" gives "A" and "B".
             ' Whitespace between entries falls before <driverdesc> and is dropped. The trailing
             ' chunk has no tag and is skipped.
-            Dim xout1bc() As String = Split(xout1bb(1), "</driverdesc>")
+            Dim xIgnoreEntries() As String = Split(xIgnoreStartParts(1), "</driverdesc>")
 
-            For Each line In xout1bc
+            For Each line In xIgnoreEntries
                 If line.ToString.Contains("driverdesc") Then
                     Dim v1_test = Split(line, "<driverdesc>")
                     IgnoredNics.Add(v1_test(1))
