@@ -27,13 +27,13 @@ Public Class Form1
     Private Sub LoadNICprofiles()
 
         Try
-            If Not File.Exists(Application.StartupPath.ToString & "\NIC_SpeedDuplex.config") Then
-                MsgBox("Unable to load NIC profiles. Please verify " & Application.StartupPath.ToString & "\NIC_SpeedDuplex.config exists.", MsgBoxStyle.Critical)
+            If Not File.Exists(Application.StartupPath & "\NIC_SpeedDuplex.config") Then
+                MsgBox("Unable to load NIC profiles. Please verify " & Application.StartupPath & "\NIC_SpeedDuplex.config exists.", MsgBoxStyle.Critical)
                 ' Exit Sub leaves the whole method, so the ignore list below is not loaded either.
                 Exit Sub
             Else
 
-                Dim xConfigText As String = File.ReadAllText(Application.StartupPath.ToString & "\NIC_SpeedDuplex.config")
+                Dim xConfigText As String = File.ReadAllText(Application.StartupPath & "\NIC_SpeedDuplex.config")
                 ' Only the text before the first </ALLNICS> is parsed as profiles. Any chunk there
                 ' that contains "driverdesc" must carry all ten tags. A missing tag makes an index
                 ' (1) throw, and the catch below ends profile loading. Rows added before that
@@ -44,7 +44,7 @@ Public Class Form1
                 For Each line In xNicEntries
                     ' The match is case-sensitive, so the tag must be written in lowercase as
                     ' driverdesc.
-                    If line.ToString.Contains("driverdesc") Then
+                    If line.Contains("driverdesc") Then
 
                         ' Index (1) takes the text after the first opening tag, and index (0) of
                         ' the next split takes the text up to the closing tag. For example,
@@ -92,7 +92,7 @@ Public Class Form1
 
         Catch ex As Exception
             ' This message is also shown when the file exists but a profile is malformed.
-            MsgBox("Unable to load NIC profiles. Please verify " & Application.StartupPath.ToString & "\NIC_SpeedDuplex.config exists.", MsgBoxStyle.Critical)
+            MsgBox("Unable to load NIC profiles. Please verify " & Application.StartupPath & "\NIC_SpeedDuplex.config exists.", MsgBoxStyle.Critical)
         End Try
 
 
@@ -100,10 +100,10 @@ Public Class Form1
         Dim xIgnoreConfigText As String
         ' This part runs even after profile parsing failed, and it has no Try. The file is read a
         ' second time.
-        If Not File.Exists(Application.StartupPath.ToString & "\NIC_SpeedDuplex.config") Then
-            MsgBox("Unable to load Ignored NIC profiles. Please verify " & Application.StartupPath.ToString & "\NIC_SpeedDuplex.config exists.", MsgBoxStyle.Critical)
+        If Not File.Exists(Application.StartupPath & "\NIC_SpeedDuplex.config") Then
+            MsgBox("Unable to load Ignored NIC profiles. Please verify " & Application.StartupPath & "\NIC_SpeedDuplex.config exists.", MsgBoxStyle.Critical)
         Else
-            xIgnoreConfigText = File.ReadAllText(Application.StartupPath.ToString & "\NIC_SpeedDuplex.config")
+            xIgnoreConfigText = File.ReadAllText(Application.StartupPath & "\NIC_SpeedDuplex.config")
             Dim xIgnoreEndParts() As String = Split(xIgnoreConfigText, "</NICSIGNORE>", , CompareMethod.Binary)
             Dim xIgnoreStartParts() As String = Split(xIgnoreEndParts(0), "<NICSIGNORE>")
             ' Without a <NICSIGNORE> tag before the first </NICSIGNORE> nothing is ignored.
@@ -115,7 +115,7 @@ Public Class Form1
             Dim xIgnoreEntries() As String = Split(xIgnoreStartParts(1), "</driverdesc>")
 
             For Each line In xIgnoreEntries
-                If line.ToString.Contains("driverdesc") Then
+                If line.Contains("driverdesc") Then
                     Dim v1_test = Split(line, "<driverdesc>")
                     IgnoredNics.Add(v1_test(1))
                 End If
@@ -421,9 +421,9 @@ Public Class Form1
                                 If dgv1(1, xRowCounter).Value = vbNullString Then
                                     ' Each adapter appears as " [ 100 Mb Full ] name". A system
                                     ' with several adapters has its entries joined by " || ".
-                                    dgv1(1, xRowCounter).Value = " [ " & xSpeedDesc & " ] " & xNicNameInfo.ToString
+                                    dgv1(1, xRowCounter).Value = " [ " & xSpeedDesc & " ] " & xNicNameInfo
                                 Else
-                                    dgv1(1, xRowCounter).Value = dgv1(1, xRowCounter).Value & " || " & " [ " & xSpeedDesc & " ] " & xNicNameInfo.ToString
+                                    dgv1(1, xRowCounter).Value = dgv1(1, xRowCounter).Value & " || " & " [ " & xSpeedDesc & " ] " & xNicNameInfo
                                 End If
                             End If
                             ' The counter advances on every profile row, matched or not, so it
@@ -440,7 +440,7 @@ Public Class Form1
 
                 Catch ex As Exception
                     ' The error replaces any adapter text already written for this system.
-                    dgv1(1, xRowCounter).Value = ex.Message.ToString
+                    dgv1(1, xRowCounter).Value = ex.Message
                 End Try
 
             End If
@@ -459,13 +459,13 @@ Public Class Form1
 
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            input_ListPath.Text = OpenFileDialog1.FileName.ToString
+            input_ListPath.Text = OpenFileDialog1.FileName
         End If
 
         Dim xContents() As String
 
-        If File.Exists(input_ListPath.Text.ToString) Then
-            xContents = File.ReadAllLines(input_ListPath.Text.ToString)
+        If File.Exists(input_ListPath.Text) Then
+            xContents = File.ReadAllLines(input_ListPath.Text)
             For Each line In xContents
                 dgv1.Rows.Add(line)
             Next
@@ -528,9 +528,9 @@ Public Class Form1
                                     End If
 
                                     If dgv1(1, xRowCounter).Value = vbNullString Then
-                                        dgv1(1, xRowCounter).Value = " [ " & xSpeedDesc & " ] " & xNicNameInfo.ToString
+                                        dgv1(1, xRowCounter).Value = " [ " & xSpeedDesc & " ] " & xNicNameInfo
                                     Else
-                                        dgv1(1, xRowCounter).Value = dgv1(1, xRowCounter).Value & " || " & " [ " & xSpeedDesc & " ] " & xNicNameInfo.ToString
+                                        dgv1(1, xRowCounter).Value = dgv1(1, xRowCounter).Value & " || " & " [ " & xSpeedDesc & " ] " & xNicNameInfo
                                     End If
                                 End If
                             Catch ex As Exception
@@ -548,7 +548,7 @@ Public Class Form1
                     Application.DoEvents()
 
                 Catch ex As Exception
-                    dgv1(1, xRowCounter).Value = ex.Message.ToString
+                    dgv1(1, xRowCounter).Value = ex.Message
                 End Try
 
             End If
