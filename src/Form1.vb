@@ -116,8 +116,7 @@ Public Class Form1
 
             For Each line In xIgnoreEntries
                 If line.Contains("driverdesc") Then
-                    Dim v1_test = Split(line, "<driverdesc>")
-                    IgnoredNics.Add(v1_test(1))
+                    IgnoredNics.Add(Split(line, "<driverdesc>")(1))
                 End If
                 Application.DoEvents()
             Next
@@ -157,8 +156,6 @@ Public Class Form1
                         ' below may write to it. If write access is refused, the call throws and
                         ' the rest of this system is reported as an error.
                         oFinalKey = oReg.OpenSubKey("System\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002bE10318}\" & xSubName, True)
-
-                        'Do the work here
 
                         Dim xDgv2RowCounter As Integer = 0
 
@@ -521,7 +518,6 @@ Public Class Form1
                         If Not String.IsNullOrEmpty(oFinalKey.GetValue("DriverDesc")) Then
                             Try
                                 xNicNameInfo = oFinalKey.GetValue("DriverDesc")
-                                IgnoredNics.Contains(xNicNameInfo)
                                 If Not IgnoredNics.Contains(xNicNameInfo) Then
                                     If Not xNicList.Contains(xNicNameInfo) Then
                                         xNicNameInfo = "[MISSING FROM LOADED NIC PROFILES] " & xNicNameInfo
